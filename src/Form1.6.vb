@@ -241,7 +241,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AboutPicture_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AboutPicture.Click
-        Form4.Show()
+        AboutBox.Show()
     End Sub
 
     Private Sub AboutPicture_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles AboutPicture.MouseDown

@@ -142,6 +142,30 @@ Partial Public Class Form1
         MyBase.Dispose(disposing)
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        newtooltip = New MyTooltip(components)
+        rm = New System.Resources.ResourceManager("TalsaRel.Language", GetType(Form1).Assembly)
+        recipeMenu = New System.Windows.Forms.ContextMenuStrip(components)
+        getRecipe = New System.Windows.Forms.ToolStripMenuItem
+        getRecipe2 = New System.Windows.Forms.ToolStripMenuItem
+        getRecipe3 = New System.Windows.Forms.ToolStripMenuItem
+        AddHandler getRecipe.Click, AddressOf ShortcutMenuClick
+        AddHandler getRecipe2.Click, AddressOf ShortcutMenu2Click
+        AddHandler getRecipe3.Click, AddressOf ShortcutMenu3Click
+        tTimer = New System.Windows.Forms.Timer(components)
+        tMyTimer = New System.Windows.Forms.Timer(components)
+        WhiteBMP = My.Resources.white9030
+        ColumnNumber = ServerDataGridView.ColumnCount
+        ' Milliseconds a projector gets to answer a query before its reply is read.
+        readdelaytime = 300
+        AddHandler Load, AddressOf Form1_Load
+        AddHandler MouseDown, AddressOf Form1_MouseDown
+        AddHandler MouseMove, AddressOf Form1_MouseMove
+        AddHandler MouseUp, AddressOf Form1_MouseUp
+        AddHandler Resize, AddressOf Form1_Resize
+    End Sub
+
 <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

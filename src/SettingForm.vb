@@ -1,7 +1,6 @@
 Public Class SettingForm
 
     Private rcCaption As Rectangle
-    Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
 
     ''' <summary>
     ''' Every WM_NCHITTEST goes only to the helper and never to the base WndProc, so the helper
@@ -292,19 +291,19 @@ Public Class SettingForm
     ''' Records the press point in client coordinates. With no border, these equal the offset from
     ''' the form's top-left corner.
     ''' </summary>
-    Private Sub SettingForm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SettingForm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         lCurX = e.X
         lCurY = e.Y
         IsDraging = True
         tTimer.Enabled = True
     End Sub
 
-    Private Sub SettingForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SettingForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         ' Stops the timer once no button is held, in case the release arrived without MouseUp.
         If e.Button = Windows.Forms.MouseButtons.None Then tTimer.Enabled = False
     End Sub
 
-    Private Sub SettingForm_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SettingForm_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         IsDraging = False
         tTimer.Enabled = False
     End Sub
