@@ -69,6 +69,35 @@ Module Ui
         Return path
     End Function
 
+    ''' <summary>
+    ''' Starts a projector stand-in at ip, set up by configure; the caller stops it.
+    ''' </summary>
+    Public Function StartProjector(ByVal ip As String, ByVal configure As Action(Of ProjectorDevice)) As ProjectorDevice
+        Dim device As New ProjectorDevice With {.IP = ip}
+        configure(device)
+        device.Start()
+        Return device
+    End Function
+
+    Public Function DefaultsFile() As String
+        Return IO.Path.Combine(Global.TalsaRel.My.MyProject.Application.Info.DirectoryPath, "defaultsetting.ini")
+    End Function
+
+    ''' <summary>
+    ''' Writes the default settings file with the given "key=value" entries and reads it back.
+    ''' </summary>
+    Public Sub UseDefaults(ByVal form As Form1, ByVal ParamArray entries() As String)
+        IO.File.WriteAllText(DefaultsFile, "[defaults]" & vbCrLf & String.Join(vbCrLf, entries) & vbCrLf)
+        form.initialdefaultsetting()
+    End Sub
+
+    ''' <summary>
+    ''' One line of a projector list file: monitored, group, IP, host, MAC, limits and model ID.
+    ''' </summary>
+    Public Function ListRow(ByVal monitor As String, ByVal ip As String, ByVal filterLimit As String, ByVal lampLimit As String, ByVal modelId As String) As String
+        Return String.Join(vbTab, monitor, "Group " & ip, ip, "PJ " & ip, "00-60-E9-00-00-01", "127.0.0.254", "255.0.0.0", filterLimit, lampLimit, "OFF", modelId)
+    End Function
+
     Private Class NamedImages
         Inherits ResourceManager
         Public Overrides Function GetObject(ByVal name As String, ByVal culture As CultureInfo) As Object
