@@ -103,6 +103,9 @@ Module Ui
         Public Overrides Function GetObject(ByVal name As String, ByVal culture As CultureInfo) As Object
             Return New Bitmap(1, 1) With {.Tag = name}
         End Function
+        Public Overrides Function GetObject(ByVal name As String) As Object
+            Return GetObject(name, Nothing)
+        End Function
     End Class
 
     ''' <summary>
@@ -131,13 +134,17 @@ Module Ui
 
     ''' <summary>
     ''' Runs the action, from inside the modal loop that shows it, once a window whose type name is
-    ''' typeName is open.
+    ''' typeName has been open for a while: Mono lets timers tick while it maps a window, before
+    ''' that loop starts.
     ''' </summary>
     Public Sub WhenShown(ByVal typeName As String, ByVal action As Action(Of Form))
         Dim watch As New Windows.Forms.Timer With {.Interval = 50}
+        Dim seen As Integer = 0
         AddHandler watch.Tick, Sub()
                                    For Each open As Form In Application.OpenForms
                                        If open.Visible AndAlso open.GetType.Name = typeName Then
+                                           seen += 1
+                                           If seen < 5 Then Exit For
                                            watch.Dispose()
                                            action(open)
                                            Exit For
