@@ -50,6 +50,8 @@ Module Ui
     Public Function StartApp() As Form1
         If Not started Then
             started = True
+            ' Every projector stand-in listens on the loopback.
+            Environment.SetEnvironmentVariable("CFGAPI_ADDRESS", "127.255.255.255")
             For Each name As String In New String() {"Resources", "ICONResource", "ICONResource2"}
                 GetType(Form1).Assembly.GetType("TalsaRel.My.Resources." & name).GetField("resourceMan", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New NamedImages)
             Next
@@ -73,10 +75,17 @@ Module Ui
     ''' Starts a projector stand-in at ip, set up by configure; the caller stops it.
     ''' </summary>
     Public Function StartProjector(ByVal ip As String, ByVal configure As Action(Of ProjectorDevice)) As ProjectorDevice
-        Dim device As New ProjectorDevice With {.IP = ip}
+        Dim device As New ProjectorDevice With {.IP = ip, .MAC = MacOf(ip)}
         configure(device)
         device.Start()
         Return device
+    End Function
+
+    ''' <summary>
+    ''' The MAC that the tests give the module at ip: its last number in the last place.
+    ''' </summary>
+    Public Function MacOf(ByVal ip As String) As String
+        Return "00-60-E9-00-00-" & ip.Split("."c)(3).PadLeft(2, "0"c)
     End Function
 
     Public Function DefaultsFile() As String
@@ -95,7 +104,7 @@ Module Ui
     ''' One line of a projector list file: monitored, group, IP, host, MAC, limits and model ID.
     ''' </summary>
     Public Function ListRow(ByVal monitor As String, ByVal ip As String, ByVal filterLimit As String, ByVal lampLimit As String, ByVal modelId As String) As String
-        Return String.Join(vbTab, monitor, "Group " & ip, ip, "PJ " & ip, "00-60-E9-00-00-01", "127.0.0.254", "255.0.0.0", filterLimit, lampLimit, "OFF", modelId)
+        Return String.Join(vbTab, monitor, "Group " & ip, ip, "PJ " & ip, MacOf(ip), "127.0.0.254", "255.0.0.0", filterLimit, lampLimit, "OFF", modelId)
     End Function
 
     Private Class NamedImages
