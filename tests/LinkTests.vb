@@ -38,7 +38,7 @@ Public Class LinkTests
                                                  Click(remote.closePicture)
                                              End Sub)
                     form.ServerDataGridView.Columns("Column1").ContextMenuStrip.Items(2).PerformClick()
-                    Assert.Equal({"00-60-E9-00-00-01", "< Power on > command accepted", "System Status:Projector on", "< S-Video > command accepted", "S_Video_hilight",
+                    Assert.Equal({"00-60-E9-00-00-02", "< Power on > command accepted", "System Status:Projector on", "< S-Video > command accepted", "S_Video_hilight",
                                   "Input Status:S-Video", "Lamp Timer: 100", "System Status:Cooling", "System Status:Standby", "Please power on the projector first."}, seen)
                     Assert.True(form.Visible)
                 End Sub)
