@@ -76,10 +76,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub RestoreWindow()
-        ' The form was hidden on minimize, so it is shown before its state is set back to Normal.
+        ' The form was hidden on minimize. Its state is set back to Normal, and the window system
+        ' has taken that, before it is shown; shown still minimized, Form1_Resize hides it again.
+        WindowState = FormWindowState.Normal
+        Do While WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
         Me.Show()
         NotifyIcon1.Visible = False
-        WindowState = FormWindowState.Normal
         Me.Focus()
         Me.Visible = True
     End Sub

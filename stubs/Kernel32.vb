@@ -1,6 +1,7 @@
 ' Stand-in for kernel32's WritePrivateProfileString, which this machine can't have. It writes the
 ' file as modProFile reads it: CRLF lines, "[section]" and "key=value"; a key is replaced in place
-' or added to its section, and the section or the file is created when absent.
+' or added to its section, and the section or the file is created when absent. Like the ANSI
+' original it writes the system code page, with no byte order mark.
 Imports System.IO
 Imports System.Text
 
@@ -25,7 +26,7 @@ Public Module Kernel32
         Else
             lines.Insert(sectionEnd, entry)
         End If
-        File.WriteAllText(lpFileName, String.Join(vbCrLf, lines) & vbCrLf, Encoding.Default)
+        File.WriteAllBytes(lpFileName, Encoding.Default.GetBytes(String.Join(vbCrLf, lines) & vbCrLf))
         Return 1
     End Function
 End Module
