@@ -36,7 +36,7 @@ Public Class EditSettingForm
         Dim row As Integer = ServerForm.selectprojector
         With Form1.ServerDataGridView
             Dim oldhostname As String = .Item("Column4", row).Value
-            .Item("Column1", row).Value = If(monitorflag.Checked, "ON", "OFF")
+            .Item("Column1", row).Value = monitorflag.Checked
             .Item("Column2", row).Value = GroupNameTextBox.Text
             .Item("Column3", row).Value = IPText.Text
             .Item("Column4", row).Value = newhostname.Text

@@ -613,6 +613,8 @@ Partial Public Class Form1
             Dim hti As DataGridView.HitTestInfo = ServerDataGridView.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell Then
                 clickedCell = ServerDataGridView.Rows(hti.RowIndex).Cells(hti.ColumnIndex)
+                ' Mono's grid does not open a column's menu by itself.
+                If clickedCell.OwningColumn.ContextMenuStrip IsNot Nothing Then clickedCell.OwningColumn.ContextMenuStrip.Show(ServerDataGridView, e.Location)
             End If
         End If
     End Sub

@@ -114,13 +114,13 @@ Partial Class ServerForm
         'Login: IDLabel, IDTextBox, PasswordLabel, PasswordTextBox
         '
         Me.IDLabel.AutoSize = True
-        Me.IDLabel.Location = New System.Drawing.Point(450, 193)
-        Me.IDTextBox.Location = New System.Drawing.Point(530, 190)
+        Me.IDLabel.Location = New System.Drawing.Point(320, 315)
+        Me.IDTextBox.Location = New System.Drawing.Point(400, 312)
         Me.IDTextBox.Name = "IDTextBox"
         Me.IDTextBox.Size = New System.Drawing.Size(100, 21)
         Me.PasswordLabel.AutoSize = True
-        Me.PasswordLabel.Location = New System.Drawing.Point(450, 219)
-        Me.PasswordTextBox.Location = New System.Drawing.Point(530, 216)
+        Me.PasswordLabel.Location = New System.Drawing.Point(320, 341)
+        Me.PasswordTextBox.Location = New System.Drawing.Point(400, 338)
         Me.PasswordTextBox.Name = "PasswordTextBox"
         Me.PasswordTextBox.PasswordChar = "*"c
         Me.PasswordTextBox.Size = New System.Drawing.Size(100, 21)
@@ -128,9 +128,9 @@ Partial Class ServerForm
         'Pictures
         '
         Dim pictures() As System.Windows.Forms.PictureBox = {Me.LoginPicture, Me.CancelPicture, Me.SearchPicture, Me.SaveSettingPicture, Me.CancelSavePicture}
-        Dim left() As Integer = {500, 570, 8, 500, 570}
+        Dim left() As Integer = {510, 572, 8, 510, 572}
         For i As Integer = 0 To pictures.Length - 1
-            pictures(i).Location = New System.Drawing.Point(left(i), If(i < 2, 245, 345))
+            pictures(i).Location = New System.Drawing.Point(left(i), If(i < 2, 305, 365))
             pictures(i).Size = New System.Drawing.Size(60, 47)
             pictures(i).SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Next
@@ -153,7 +153,7 @@ Partial Class ServerForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.MidnightBlue
         Me.ForeColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(640, 400)
+        Me.ClientSize = New System.Drawing.Size(640, 420)
         Me.Controls.Add(Me.ModuleListView)
         Me.Controls.AddRange(labels)
         Me.Controls.AddRange(fields)

@@ -70,7 +70,7 @@ Public Class ServerForm
         Dim found As ListViewItem = ModuleListView.SelectedItems(0)
         With Form1.ServerDataGridView
             Dim row As Integer = .Rows.Add()
-            .Item("Column1", row).Value = If(monitorflag.Checked, "ON", "OFF")
+            .Item("Column1", row).Value = monitorflag.Checked
             .Item("Column2", row).Value = GroupNameTextBox.Text
             .Item("Column3", row).Value = IPTextBox.Text
             .Item("Column4", row).Value = HostnameTextBox.Text

@@ -92,4 +92,19 @@ Public Class ProjectorListTests
                 Assert.Equal("Lab", form.ServerDataGridView("Column2", 0).Value)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub RightClickOnACellOpensTheRowMenuForItsRow()
+        Run(Sub()
+                Dim form As Form1 = StartApp()
+                form.LoadFile(ListFile(Row1, Row2))
+                Dim grid As DataGridView = form.ServerDataGridView
+                Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("Column3").Index, 1, False)
+                GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 5, cell.Y + 5, 0)})
+                Dim menu As ContextMenuStrip = grid.Columns("Column3").ContextMenuStrip
+                Assert.True(Pump(Function() menu.Visible))
+                menu.Close()
+                Assert.Equal(1, form.clickedCell.RowIndex)
+            End Sub)
+    End Sub
 End Class

@@ -34,7 +34,7 @@ Public Class SearchTests
                     Assert.True(form.Visible)
                     Dim grid As DataGridView = form.ServerDataGridView
                     Assert.Equal(2, grid.Rows.Count)
-                    Assert.Equal({"ON", "Room 127.0.0.3", "127.0.0.3", "PJ-B", "00-60-E9-00-00-03", "127.0.0.254", "255.0.0.0", "800", "1500", "OFF", "2"},
+                    Assert.Equal({"True", "Room 127.0.0.3", "127.0.0.3", "PJ-B", "00-60-E9-00-00-03", "127.0.0.254", "255.0.0.0", "800", "1500", "OFF", "2"},
                                  {"Column1", "Column2", "Column3", "Column4", "Column5", "Column6", "Column7", "Column8", "Column15", "Column16", "Column17"}.Select(Function(c) CStr(grid(c, 1).Value)))
                     Click(form.GetPicture)
                     Assert.Equal({"power", "standby"}, {ImageName(grid("Column9", 0).Value), ImageName(grid("Column9", 1).Value)})
