@@ -45,9 +45,11 @@ Module ApiHitTestHandling
         '   的說明 (Currently, only works for soft maximized windows)
         If Not (m.Msg = WM_NCHITTEST) Then Return
 
-        '' m.LParam.ToInt32() 取得 Mouse 的座標 (叫做 Client Coordinates).
+        '' m.LParam 的低 32 位元取得 Mouse 的座標 (叫做 Client Coordinates).
         '' 注意到 Client Coordinates 號稱是指相對於 Screen 的座標，不會相對於 Form.
-        Dim CursorLocation As New System.Drawing.Point(m.LParam.ToInt32())
+        ' Shifting the low 32 bits up and back keeps a negative y, and does not overflow in a 64-bit
+        ' process, where the position is not sign-extended.
+        Dim CursorLocation As New System.Drawing.Point(CInt((m.LParam.ToInt64() << 32) >> 32))
 
         '' PointToClient 可以把 Client Coordinates 轉為 Form (Window) Coordinates.
         '' 關於 Coodinates 的更多資料，請見

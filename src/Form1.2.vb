@@ -245,12 +245,12 @@ Partial Public Class Form1
                 LanguageSet()
 
             Case 1053
-                ci = New CultureInfo("sw")
+                ci = New CultureInfo("sv")
                 Thread.CurrentThread.CurrentUICulture = ci
                 LanguageSet()
 
             Case 2077
-                ci = New CultureInfo("sw")
+                ci = New CultureInfo("sv")
                 Thread.CurrentThread.CurrentUICulture = ci
                 LanguageSet()
 
@@ -552,12 +552,12 @@ Partial Public Class Form1
                                     Me.Hide()
                                     ControlForm.MACAddress.Text = ServerDataGridView("Column5", clickedCell.RowIndex).Value
                                     ControlForm.ShowDialog()
-                                    ' Both flags are cleared before leaving the loop, so the next
-                                    ' click waits for a fresh connection result.
-                                    connecttimerflag = False
-                                    selected = False
-                                    Exit While
                                 End If
+                                ' Both flags are cleared before leaving the loop, so the next
+                                ' click waits for a fresh connection result.
+                                connecttimerflag = False
+                                selected = False
+                                Exit While
                             Case "Waiting to Connect"
                                 Winsock.Close()
                                 Winsock.Dispose()

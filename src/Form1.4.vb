@@ -519,6 +519,7 @@ Partial Public Class Form1
                 sr.Close()
             Else  ' Not data File
                 MsgBox("Not data File")
+                sr.Close()
                 Exit Sub
             End If
 

@@ -496,12 +496,13 @@ Partial Public Class Form1
                 End Select
             End If
             ' cnt is zeroed on every tick that finishes without an exception. If a Substring, Asc
-            ' or Int call throws, the empty Catch skips this line. cnt, messagebuffer,
-            ' flag_function and Timer3 then stay as they were, and the next tick sees the same
-            ' state again.
+            ' or Int call throws, the Catch ends the query as for a reply that is not understood.
             cnt = 0
         Catch ex As Exception
-
+            messagebuffer = ""
+            flag_function = &HFF
+            Timer3.Enabled = False
+            cnt = 0
         End Try
 
     End Sub

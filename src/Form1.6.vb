@@ -2,8 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Any exception from the dialog, Stopscan or LoadFile is swallowed, so a failed load gives the
-    ''' user no message.
+    ''' Any exception from the dialog, Stopscan or LoadFile is shown to the user.
     ''' </summary>
     Private Sub LoadPicture_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LoadPicture.Click
         Try
@@ -27,7 +26,7 @@ Partial Public Class Form1
                 End If
             End With
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, rm.GetString("info"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub

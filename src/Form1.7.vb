@@ -9,8 +9,8 @@ Partial Public Class Form1
 
     Public Sub ResetLANModule(ByVal index As Integer)
         Atop.CFGAPI.DefaultAck(False)
-        ' Any exception here is discarded, including one from an out-of-range index, so the caller
-        ' cannot tell whether the push happened.
+        ' Any exception here, including one from an out-of-range index, is shown to the user, who
+        ' then knows that the push did not happen.
         Try
             Atop.CFGAPI.DefaultAck(False)
             ' Fields are positional and "@"-separated, so reordering them or dropping an empty ""
@@ -19,7 +19,7 @@ Partial Public Class Form1
 
             Atop.CFGAPI.GWConfig(strSTMP)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, rm.GetString("info"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -121,6 +121,7 @@ Partial Public Class Form1
         objProcess = System.Diagnostics.Process.Start(objProcessStartInfo)
         ' Blocks the calling thread, usually the UI thread, until arp.exe exits.
         objProcess.WaitForExit()
+        objProcess.Dispose()
     End Sub
 
     'Drag Form 

@@ -243,7 +243,7 @@ Public Class SettingForm
     ''' <summary>
     ''' Copies the chosen thresholds into every device row, overwriting whatever each row held.
     ''' Column8 gets the filter hours and Column15 the lamp hours, as the item text, for example
-    ''' "800". Both combo boxes must hold a selection here.
+    ''' "800". A combo box with no selection leaves its column as it was.
     ''' </summary>
     Public Sub UpdateLampFilterTimer()
         If Form1.ServerDataGridView.Rows.Count <= 0 Then
@@ -251,8 +251,8 @@ Public Class SettingForm
         End If
         Dim rowIndex As Integer
         For rowIndex = 0 To Form1.ServerDataGridView.Rows.Count - 1
-            Form1.ServerDataGridView.Item("Column8", rowIndex).Value = FilterTimerComboBox.SelectedItem.ToString
-            Form1.ServerDataGridView.Item("Column15", rowIndex).Value = LampTimerComboBox.SelectedItem.ToString
+            If FilterTimerComboBox.SelectedItem IsNot Nothing Then Form1.ServerDataGridView.Item("Column8", rowIndex).Value = FilterTimerComboBox.SelectedItem.ToString
+            If LampTimerComboBox.SelectedItem IsNot Nothing Then Form1.ServerDataGridView.Item("Column15", rowIndex).Value = LampTimerComboBox.SelectedItem.ToString
         Next
     End Sub
 

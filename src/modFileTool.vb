@@ -175,7 +175,8 @@ Module modFileTool
         Dim strPath, strCurFilename, strRetValue As String
 
         ' These are taken before the pattern is extended below, so each recursive call reuses the
-        ' original name part in its subfolder.
+        ' original name part in its subfolder. A folder named without a trailing backslash is
+        ' itself the searched folder, with every name.
         strPath = MyGetPathName(strFilename)
         strCurFilename = MyGetFileName(strFilename)
 
@@ -187,6 +188,8 @@ Module modFileTool
             If InStrRev(strFilename, ".") > 0 Or InStrRev(strFilename, "*") > 0 Or InStrRev(strFilename, "?") > 0 Then
                 'nop
             ElseIf (GetAttr(strFilename) And FileAttribute.Directory) Then
+                strPath = strFilename
+                strCurFilename = "*.*"
                 strFilename &= "\*.*"
             End If
         End If
@@ -195,7 +198,7 @@ Module modFileTool
         ' below start a new search.
         strRetValue = Dir(strFilename, Attributes)
 
-        If strRetValue <> "" Then
+        If strRetValue <> "" Or bSearchSub Then
             Do Until strRetValue = ""
                 count += 1
 
@@ -206,15 +209,17 @@ Module modFileTool
             Loop
 
             If bSearchSub = True Then
-                ' One slot per entry. Slots for non-folders stay Nothing and are skipped when
-                ' merging.
-                ReDim arrFolder(count)
-                For i = 0 To count
-                    If (GetAttr(strPath & "\" & arrData(i)) And FileAttribute.Directory) Then
-                        arrFolder(i) = MyDir(strPath & "\" & arrData(i) & "\" & strCurFilename, Attributes, bSearchSub)
+                ' One slot per subfolder, whether or not its name matches the pattern. Slots of
+                ' folders with no match stay Nothing and are skipped when merging.
+                Dim arrSub() As String = Directory.GetDirectories(strPath)
+                ReDim arrFolder(UBound(arrSub))
+                For i = 0 To UBound(arrSub)
+                    arrSub(i) = Path.GetFileName(arrSub(i))
+                    If (GetAttr(strPath & "\" & arrSub(i)) And FileAttribute.Directory) Then
+                        arrFolder(i) = MyDir(strPath & "\" & arrSub(i) & "\" & strCurFilename, Attributes, bSearchSub)
                         If Not IsNothing(arrFolder(i)) Then
                             For j = 0 To UBound(arrFolder(i))
-                                arrFolder(i)(j) = arrData(i) & "\" & arrFolder(i)(j)
+                                arrFolder(i)(j) = arrSub(i) & "\" & arrFolder(i)(j)
                             Next
                         End If
                     End If
@@ -232,7 +237,7 @@ Module modFileTool
                 Next
             End If
 
-            Return arrData
+            Return IIf(count < 0, Nothing, arrData)
         Else
             Return Nothing
         End If
@@ -246,6 +251,7 @@ Module modFileTool
 
         If fileFD.Exists() Then
             fileFD.Delete()
+            MyDeleteFile = True
         End If
     End Function
 
@@ -316,10 +322,10 @@ Module modFileTool
         If FSize = 0 Then Return Nothing
 
         Dim FStream As System.IO.FileStream
-        ' With GetLen set, the count is capped by the bytes left after hFileSeek. With length 100
-        ' and seek 10, GetLen 50 reads 50 and GetLen 200 reads 90.
+        ' The count is the bytes left after hFileSeek, capped by GetLen when set. With length 100
+        ' and seek 10, GetLen 50 reads 50 and GetLen 0 or 200 reads 90.
+        FSize -= hFileSeek
         If GetLen > 0 Then
-            FSize -= hFileSeek
             If FSize > GetLen Then FSize = GetLen
         End If
 

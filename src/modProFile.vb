@@ -88,13 +88,14 @@ Module modProFile
             Exit Function
         End If
         iAd1 = iAd1 + Len(lpApplicationName)
-        ' The section ends at the next line that starts with "[". Example: "[Server]" CRLF
-        ' "Window=556" CRLF "[Client]" returns "Window=556" without the final CRLF.
-        iAd2 = InStr(iAd1, strIniFile, vbCrLf & "[")
+        ' The section ends at the next line that starts with "[", which may be the line right after
+        ' the header. Example: "[Server]" CRLF "Window=556" CRLF "[Client]" returns "Window=556"
+        ' without the final CRLF, and "[Server]" CRLF "[Client]" returns "".
+        iAd2 = InStr(iAd1 - lenNewLine, strIniFile, vbCrLf & "[")
         If iAd2 = 0 Then
             StrGetPrivateProfileSection = Mid$(strIniFile, iAd1)
         Else
-            StrGetPrivateProfileSection = Mid$(strIniFile, iAd1, iAd2 - iAd1)
+            StrGetPrivateProfileSection = Mid$(strIniFile, iAd1, Math.Max(0, iAd2 - iAd1))
         End If
     End Function
 

@@ -48,6 +48,36 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub ALinkMadeWhileTheConnectTimerRunsReturnsWithoutTheWindow()
+        Dim projector As ProjectorDevice = StartProjector("127.0.0.2", Sub(p) p.Power = "800")
+        Try
+            Run(Sub()
+                    Dim form As Form1 = StartApp()
+                    form.LoadFile(ListFile(ListRow("ON", "127.0.0.2", "300", "1000", "1")))
+                    form.clickedCell = form.ServerDataGridView("Column2", 0)
+                    ' Should the link never return, this lets it leave through its failure branch.
+                    Dim stuck As Boolean = False
+                    Dim watchdog As New Windows.Forms.Timer With {.Interval = 5000}
+                    AddHandler watchdog.Tick, Sub()
+                                                  watchdog.Dispose()
+                                                  stuck = True
+                                                  AnswerMessage(DialogResult.OK)
+                                                  GetType(Form1).GetField("tmpstr", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, "Closed")
+                                              End Sub
+                    watchdog.Start()
+                    form.Timer5.Enabled = True
+                    form.ServerDataGridView.Columns("Column1").ContextMenuStrip.Items(2).PerformClick()
+                    watchdog.Dispose()
+                    Assert.False(stuck)
+                    Assert.False(Global.TalsaRel.My.MyProject.Forms.ControlForm.Visible)
+                    Assert.False(form.connecttimerflag Or form.selected)
+                End Sub)
+        Finally
+            projector.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LinkToAProjectorThatDoesNotListenSaysSo()
         Run(Sub()
                 Dim form As Form1 = StartApp()

@@ -55,6 +55,22 @@ Public Class ProjectorSettingTests
     End Sub
 
     <Fact>
+    Public Sub AFailedPushToTheModuleIsReported()
+        Run(Sub()
+                Dim form As Form1 = StartApp()
+                form.LoadFile(ListFile(ListRow("ON", "127.0.0.2", "300", "1000", "1")))
+                Environment.SetEnvironmentVariable("CFGAPI_ADDRESS", "no module here")
+                Try
+                    Dim message As Func(Of String) = AnswerMessage(DialogResult.OK)
+                    form.ResetLANModule(0)
+                    Assert.NotNull(message())
+                Finally
+                    Environment.SetEnvironmentVariable("CFGAPI_ADDRESS", "127.255.255.255")
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DhcpLocksTheAddressFields()
         Run(Sub()
                 Dim form As Form1 = StartApp()

@@ -51,6 +51,24 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub DefaultsOfAnEmptySectionStayUnsetAndSaveWithoutALampChoice()
+        Run(Sub()
+                Dim form As Form1 = StartApp()
+                File.WriteAllText(DefaultsFile, "[defaults]" & vbCrLf & "[more]" & vbCrLf & "lampalarm=2000" & vbCrLf)
+                form.initialdefaultsetting()
+                Assert.Equal("NO", form.lampdefault)
+                form.LoadFile(ListFile(ListRow("ON", "127.0.0.2", "300", "1000", "1")))
+                Click(form.SettingPicture)
+                Dim settings As SettingForm = Global.TalsaRel.My.MyProject.Forms.SettingForm
+                Assert.True(Pump(Function() settings.Visible))
+                settings.FilterTimerComboBox.SelectedIndex = 2
+                Click(settings.SaveSettingPicture)
+                Assert.Equal({"800", "1000"}, {form.ServerDataGridView("Column8", 0).Value, form.ServerDataGridView("Column15", 0).Value})
+                Assert.True(Pump(Function() Not settings.Visible))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheProductAndCloses()
         Run(Sub()
                 Dim form As Form1 = StartApp()
