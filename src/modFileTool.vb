@@ -215,13 +215,11 @@ Module modFileTool
                 ReDim arrFolder(UBound(arrSub))
                 For i = 0 To UBound(arrSub)
                     arrSub(i) = Path.GetFileName(arrSub(i))
-                    If (GetAttr(strPath & "\" & arrSub(i)) And FileAttribute.Directory) Then
-                        arrFolder(i) = MyDir(strPath & "\" & arrSub(i) & "\" & strCurFilename, Attributes, bSearchSub)
-                        If Not IsNothing(arrFolder(i)) Then
-                            For j = 0 To UBound(arrFolder(i))
-                                arrFolder(i)(j) = arrSub(i) & "\" & arrFolder(i)(j)
-                            Next
-                        End If
+                    arrFolder(i) = MyDir(strPath & "\" & arrSub(i) & "\" & strCurFilename, Attributes, bSearchSub)
+                    If Not IsNothing(arrFolder(i)) Then
+                        For j = 0 To UBound(arrFolder(i))
+                            arrFolder(i)(j) = arrSub(i) & "\" & arrFolder(i)(j)
+                        Next
                     End If
                 Next
 
