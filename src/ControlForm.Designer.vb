@@ -17,7 +17,7 @@ Partial Class ControlForm
         Me.components = New System.ComponentModel.Container
         Me.newtooltip = New MyTooltip(Me.components)
         Me.PowerOffTimer = New System.Windows.Forms.Timer(Me.components)
-        Me.CleraMessageTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.ClearMessageTimer = New System.Windows.Forms.Timer(Me.components)
         Me.PINLOCKTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MACAddress = New System.Windows.Forms.Label
         Me.TextBox5 = New System.Windows.Forms.TextBox
@@ -36,10 +36,10 @@ Partial Class ControlForm
         Me.closePicture = New System.Windows.Forms.PictureBox
         Me.SuspendLayout()
         '
-        'PowerOffTimer, CleraMessageTimer, PINLOCKTimer
+        'PowerOffTimer, ClearMessageTimer, PINLOCKTimer
         '
         Me.PowerOffTimer.Interval = 1000
-        Me.CleraMessageTimer.Interval = 3000
+        Me.ClearMessageTimer.Interval = 3000
         Me.PINLOCKTimer.Interval = 500
         '
         'MACAddress
@@ -103,7 +103,7 @@ Partial Class ControlForm
 
     End Sub
     Friend WithEvents PowerOffTimer As System.Windows.Forms.Timer
-    Friend WithEvents CleraMessageTimer As System.Windows.Forms.Timer
+    Friend WithEvents ClearMessageTimer As System.Windows.Forms.Timer
     Friend WithEvents PINLOCKTimer As System.Windows.Forms.Timer
     Friend WithEvents MACAddress As System.Windows.Forms.Label
     Friend WithEvents TextBox5 As System.Windows.Forms.TextBox

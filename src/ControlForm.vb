@@ -101,8 +101,8 @@ Public Class ControlForm
         ChooseInput(YPBPRPicture, "CS004", "ypbpr")
     End Sub
 
-    Private Sub CleraMessageTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CleraMessageTimer.Tick
-        CleraMessageTimer.Enabled = False
+    Private Sub ClearMessageTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearMessageTimer.Tick
+        ClearMessageTimer.Enabled = False
         TextBox5.Text = ""
     End Sub
 

@@ -103,7 +103,7 @@ Partial Public Class Form1
         AboutBox.ShowDialog()
     End Sub
 
-    Public Sub ChearData(ByVal index As Integer)
+    Public Sub ClearData(ByVal index As Integer)
         ' Shows the reflash icon in Column9 while the row is being polled.
         ServerDataGridView.Item("Column9", index).Value = My.Resources.reflash
     End Sub
@@ -149,7 +149,7 @@ Partial Public Class Form1
                         End If
 
                         Winsock.Connect()
-                        ChearData(i)
+                        ClearData(i)
 
                         ServerDataGridView.Rows(i).Selected = True
 

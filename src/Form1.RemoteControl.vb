@@ -54,7 +54,7 @@ Partial Public Class Form1
                         If ControlForm.Poweronreturn = False Then
                             ' The status text is cleared automatically only when Poweronreturn is
                             ' False.
-                            ControlForm.CleraMessageTimer.Enabled = True
+                            ControlForm.ClearMessageTimer.Enabled = True
                         End If
 
                         ControlForm.TextBox5.Text = "< " & ControlForm.commanditem & " >" & rm.GetString("commandack")
@@ -85,7 +85,7 @@ Partial Public Class Form1
                     ' timer stops.
                     Case 21
                         ControlForm.TextBox5.Text = rm.GetString("poweronfirst")
-                        ControlForm.CleraMessageTimer.Enabled = True
+                        ControlForm.ClearMessageTimer.Enabled = True
                         flag_function = &HFF
                         Timer3.Enabled = False
                 End Select
@@ -106,7 +106,7 @@ Partial Public Class Form1
                                 Case 0
 
                                     ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("projectoron")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ' "255" stands for both 0 and 500, so later code cannot tell
                                     ' the two apart from MyPowerStatus. receivedata is likewise
@@ -122,7 +122,7 @@ Partial Public Class Form1
                                     ' not started for a projector that is off.
                                     ControlForm.PINLOCKflag = False
                                     ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("standby")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
                                     ControlForm.MyPowerStatus = "800"
                                     ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_on()
                                     ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_hilight()
@@ -142,7 +142,7 @@ Partial Public Class Form1
                                 Case 200
                                     ControlForm.PINLOCKflag = False
                                     ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("cooling")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
                                     ControlForm.MyPowerStatus = "200"
                                     ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_on()
                                     ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_hilight()
@@ -158,7 +158,7 @@ Partial Public Class Form1
 
                                 Case 500
                                     ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("projectoron")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
                                     ControlForm.MyPowerStatus = "255"
                                     ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_hilight()
                                     ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_on()
@@ -178,7 +178,7 @@ Partial Public Class Form1
                                     Case 0
 
                                         ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("projectoron")
-                                        ControlForm.CleraMessageTimer.Enabled = True
+                                        ControlForm.ClearMessageTimer.Enabled = True
                                         ControlForm.MyPowerStatus = "255"
                                         ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_hilight()
                                         ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_on()
@@ -188,7 +188,7 @@ Partial Public Class Form1
                                     Case 800
                                         ControlForm.PINLOCKflag = False
                                         ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("standby")
-                                        ControlForm.CleraMessageTimer.Enabled = True
+                                        ControlForm.ClearMessageTimer.Enabled = True
                                         ControlForm.MyPowerStatus = "800"
                                         ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_on()
                                         ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_hilight()
@@ -205,7 +205,7 @@ Partial Public Class Form1
                                     Case 200
                                         ControlForm.PINLOCKflag = False
                                         ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("cooling")
-                                        ControlForm.CleraMessageTimer.Enabled = True
+                                        ControlForm.ClearMessageTimer.Enabled = True
                                         ControlForm.MyPowerStatus = "200"
                                         ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_on()
                                         ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_hilight()
@@ -221,7 +221,7 @@ Partial Public Class Form1
 
                                     Case 500
                                         ControlForm.TextBox5.Text = rm.GetString("systemstatus") & ":" & rm.GetString("projectoron")
-                                        ControlForm.CleraMessageTimer.Enabled = True
+                                        ControlForm.ClearMessageTimer.Enabled = True
                                         ControlForm.MyPowerStatus = "255"
                                         ControlForm.PowerOnPicture.Image = My.Resources.ICONResource.on_hilight()
                                         ControlForm.PowerOffPicture.Image = My.Resources.ICONResource.off_on()
@@ -240,7 +240,7 @@ Partial Public Class Form1
                             Select Case Val(messagebuffer.Substring(0, 3))
                                 Case 1
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("rgb1")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 1
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_hilight()
@@ -251,7 +251,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 2
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("dvi")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 2
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -285,11 +285,11 @@ Partial Public Class Form1
 
                                     End If
 
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                 Case 10
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("video")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 10
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -300,7 +300,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 20
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("svideo")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 20
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -311,7 +311,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 4
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("ypbpr")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 4
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -327,7 +327,7 @@ Partial Public Class Form1
                             Select Case Val(messagebuffer.Substring(0, 3))
                                 Case 1
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("rgb1")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 1
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_hilight()
@@ -338,7 +338,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 2
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("dvi")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 2
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -367,11 +367,11 @@ Partial Public Class Form1
                                         ControlForm.SVideoPicture.Image = My.Resources.ICONResource.S_Video_on()
                                         ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                     End If
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                 Case 10
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("video")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 10
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -382,7 +382,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 20
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("svideo")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 20
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -393,7 +393,7 @@ Partial Public Class Form1
                                     ControlForm.YPBPRPicture.Image = My.Resources.ICONResource.YPbPr_on()
                                 Case 4
                                     ControlForm.TextBox5.Text = rm.GetString("inputstatus") & ":" & rm.GetString("ypbpr")
-                                    ControlForm.CleraMessageTimer.Enabled = True
+                                    ControlForm.ClearMessageTimer.Enabled = True
 
                                     ControlForm.SourceStatus = 4
                                     ControlForm.VGA1Picture.Image = My.Resources.ICONResource.VGA_1_on()
@@ -459,7 +459,7 @@ Partial Public Class Form1
                     ' For function 5 the reply content is ignored. Only the status text timer is
                     ' started, then the common reset below ends the query.
                     Case 5
-                        ControlForm.CleraMessageTimer.Enabled = True
+                        ControlForm.ClearMessageTimer.Enabled = True
                 End Select
 
                 ' Only power codes 0 and 500 set receivedata to "000", so the PIN lock is released

@@ -441,13 +441,13 @@ Partial Public Class Form1
         End Try
 
     End Sub
-    Public Sub SaveFile(ByVal myfileneme As String)
+    Public Sub SaveFile(ByVal myfilename As String)
         Dim colcnt As Integer
         Dim mymessage As String
         mymessage = ""
         ' When the grid is empty nothing is written, and an existing file is left as it is.
         If ServerDataGridView.Rows.Count > 0 Then
-            Dim sw As New StreamWriter(myfileneme, False)
+            Dim sw As New StreamWriter(myfilename, False)
             ' This header must match the check in LoadFile exactly.
             sw.WriteLine("[Srart]")
             sw.WriteLine(ServerDataGridView.Rows.Count.ToString)
@@ -466,15 +466,15 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Public Sub LoadFile(ByVal myfileneme As String)
+    Public Sub LoadFile(ByVal myfilename As String)
         Dim colcnt As Integer
         Dim tmpstr As String
         Dim mydata(11) As String
         ' A detached cell used only to hold the parsed check value.
         Dim DatagridRowData As New DataGridViewCheckBoxCell
         ' A missing file is ignored without a message.
-        If System.IO.File.Exists(myfileneme) Then
-            Dim sr As IO.StreamReader = New IO.StreamReader(myfileneme)
+        If System.IO.File.Exists(myfilename) Then
+            Dim sr As IO.StreamReader = New IO.StreamReader(myfilename)
             tmpstr = sr.ReadLine()
             ' The header is checked before the grid is cleared, so a wrong file keeps the current
             ' list.

@@ -386,15 +386,15 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub initialdefaultsetting()
         Try
-            Dim seitingPathAndFileName As String = My.Application.Info.DirectoryPath & "\defaultsetting.ini"
+            Dim settingPathAndFileName As String = My.Application.Info.DirectoryPath & "\defaultsetting.ini"
 
-            filterdefault = MyGetPrivateProFileString("defaults", "filteralarm", seitingPathAndFileName, "NO")
-            lampdefault = MyGetPrivateProFileString("defaults", "lampalarm", seitingPathAndFileName, "NO")
-            alarmcheck = MyGetPrivateProFileString("defaults", "alarmcheck", seitingPathAndFileName, "NO")
-            sourcecheck = MyGetPrivateProFileString("defaults", "sourcecheck", seitingPathAndFileName, "NO")
-            autochecktimer = MyGetPrivateProFileString("defaults", "checktimer", seitingPathAndFileName, "NO")
-            filtercheck = MyGetPrivateProFileString("defaults", "filtercheck", seitingPathAndFileName, "NO")
-            lampcheck = MyGetPrivateProFileString("defaults", "lampcheck", seitingPathAndFileName, "NO")
+            filterdefault = MyGetPrivateProFileString("defaults", "filteralarm", settingPathAndFileName, "NO")
+            lampdefault = MyGetPrivateProFileString("defaults", "lampalarm", settingPathAndFileName, "NO")
+            alarmcheck = MyGetPrivateProFileString("defaults", "alarmcheck", settingPathAndFileName, "NO")
+            sourcecheck = MyGetPrivateProFileString("defaults", "sourcecheck", settingPathAndFileName, "NO")
+            autochecktimer = MyGetPrivateProFileString("defaults", "checktimer", settingPathAndFileName, "NO")
+            filtercheck = MyGetPrivateProFileString("defaults", "filtercheck", settingPathAndFileName, "NO")
+            lampcheck = MyGetPrivateProFileString("defaults", "lampcheck", settingPathAndFileName, "NO")
 
         Catch ex As Exception
 

@@ -55,7 +55,7 @@ Partial Public Class Form1
         SearchIPPicture.Enabled = True
         ' Resetting the counter makes the next start count from a known value. AutoPicture_Click
         ' overwrites it when polling starts.
-        autoupdatacpunter = 0
+        autoupdatecounter = 0
         tMyTimer.Enabled = False
         ServerDataGridView.Enabled = True
         newtooltip.SetToolTip(AutoPicture, rm.GetString("autogate"))
@@ -337,7 +337,7 @@ Partial Public Class Form1
                     ' The counter starts at the threshold that tMyTimer_Tick checks against. The
                     ' first tick then pushes it past the threshold, so the first check runs at
                     ' once instead of after a full interval.
-                    autoupdatacpunter = Val(autochecktimer) * ratio(ServerDataGridView.Rows.Count) * 20
+                    autoupdatecounter = Val(autochecktimer) * ratio(ServerDataGridView.Rows.Count) * 20
                     tMyTimer.Enabled = True
                     ServerDataGridView.Enabled = False
                     If SyvomexVersion = 1 Then
@@ -361,7 +361,7 @@ Partial Public Class Form1
                     GetPicture.Enabled = True
                     LoadPicture.Enabled = True
                     SearchIPPicture.Enabled = True
-                    autoupdatacpunter = 0
+                    autoupdatecounter = 0
                     tMyTimer.Enabled = False
                     ServerDataGridView.Enabled = True
                     If SyvomexVersion = 1 Then
@@ -499,7 +499,7 @@ Partial Public Class Form1
         If inprocess = True And e.Button = Windows.Forms.MouseButtons.Left Then
             lCurX = e.X
             lCurY = e.Y
-            IsDraging = True
+            IsDragging = True
             tTimer.Enabled = True
         End If
     End Sub
@@ -508,7 +508,7 @@ Partial Public Class Form1
     ''' Any mouse up ends the drag and stops tTimer, whichever button was used.
     ''' </summary>
     Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
-        IsDraging = False
+        IsDragging = False
         tTimer.Enabled = False
     End Sub
 
@@ -627,13 +627,13 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub tMyTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tMyTimer.Tick
         Try
-            autoupdatacpunter = autoupdatacpunter + 1
+            autoupdatecounter = autoupdatecounter + 1
 
             ' Threshold in ticks = interval × ratio(rows) × 20. For example, interval "1" with 10
             ' rows gives 1 × 1 × 20 = 20 ticks.
-            If autoupdatacpunter >= Val(autochecktimer) * ratio(ServerDataGridView.Rows.Count) * 20 Then
+            If autoupdatecounter >= Val(autochecktimer) * ratio(ServerDataGridView.Rows.Count) * 20 Then
 
-                autoupdatacpunter = 0
+                autoupdatecounter = 0
                 CheckStatus()
                 ' Counts completed automatic checks. Str puts a leading space before a positive
                 ' number, and Val skips that space when reading it back.

@@ -127,7 +127,7 @@ Partial Public Class Form1
     'Drag Form 
 
     Private Sub tTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tTimer.Tick
-        If IsDraging = True And inprocess = True Then
+        If IsDragging = True And inprocess = True Then
             ' lCurX/lCurY hold the cursor offset inside the form. With the cursor at 500,300 and
             ' an offset of 20,10, the form moves to 480,290.
             Me.SetDesktopLocation(System.Windows.Forms.Cursor.Position.X - lCurX, System.Windows.Forms.Cursor.Position.Y - lCurY)

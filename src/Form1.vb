@@ -94,7 +94,7 @@ Partial Public Class Form1
     Public moduleindex As Integer
     Private Const LoopCounterMax As Integer = 5
     Private poweronflag As Boolean
-    Public autoupdatacpunter As Integer
+    Public autoupdatecounter As Integer
     Private savefilename As String
     Public filterdefault As String
     Public lampdefault As String
@@ -112,7 +112,7 @@ Partial Public Class Form1
     ''' </summary>
     Private lCurX As Long
     Private lCurY As Long
-    Private IsDraging As Boolean
+    Private IsDragging As Boolean
     Private getRecipe As System.Windows.Forms.ToolStripMenuItem
     Private getRecipe2 As System.Windows.Forms.ToolStripMenuItem
     Private getRecipe3 As System.Windows.Forms.ToolStripMenuItem

@@ -284,7 +284,7 @@ Public Class SettingForm
 
     Dim lCurX As Long
     Dim lCurY As Long
-    Dim IsDraging As Boolean
+    Dim IsDragging As Boolean
     Dim WithEvents tTimer As New System.Windows.Forms.Timer
     Dim newtooltip As New MyTooltip
     ''' <summary>
@@ -294,7 +294,7 @@ Public Class SettingForm
     Private Sub SettingForm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         lCurX = e.X
         lCurY = e.Y
-        IsDraging = True
+        IsDragging = True
         tTimer.Enabled = True
     End Sub
 
@@ -304,12 +304,12 @@ Public Class SettingForm
     End Sub
 
     Private Sub SettingForm_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
-        IsDraging = False
+        IsDragging = False
         tTimer.Enabled = False
     End Sub
 
     Private Sub tTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tTimer.Tick
-        If IsDraging Then
+        If IsDragging Then
             ' Keeps the grabbed point under the cursor. For example, pressed at (40, 10) with the
             ' cursor at (500, 300), the form moves to (460, 290).
             Me.SetDesktopLocation(System.Windows.Forms.Cursor.Position.X - lCurX, System.Windows.Forms.Cursor.Position.Y - lCurY)
