@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub ShortcutMenu2Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub settingMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' clickedCell is set only by a right-click on a cell. Before the first one, the menu item
         ' does nothing.
@@ -219,7 +219,7 @@ Partial Public Class Form1
                                         'alarm 
                                         GetDataFail = True
                                         ' Sends the query up to 6 times. The 6th send exits before
-                                        ' Workerthread, so Workerthread runs at most 5 times. The
+                                        ' ReadReply, so ReadReply runs at most 5 times. The
                                         ' loop ends early once GetDataFail turns False.
                                         While GetDataFail = True
                                             Application.DoEvents()
@@ -236,7 +236,7 @@ Partial Public Class Form1
                                                 Exit While
                                             End If
 
-                                            Workerthread()
+                                            ReadReply()
 
                                         End While
                                         ' checkcounter is shared by every retry loop, so it is
@@ -265,7 +265,7 @@ Partial Public Class Form1
                                                         Exit Do
                                                     End If
 
-                                                    Workerthread()
+                                                    ReadReply()
 
                                                 Loop
 
@@ -299,7 +299,7 @@ Partial Public Class Form1
                                                         Exit Do
                                                     End If
 
-                                                    Workerthread()
+                                                    ReadReply()
                                                 Loop
 
                                                 checkcounter = 0
@@ -330,7 +330,7 @@ Partial Public Class Form1
                                                     Exit While
                                                 End If
 
-                                                Workerthread()
+                                                ReadReply()
                                             End While
                                             checkcounter = 0
                                         End If
@@ -353,7 +353,7 @@ Partial Public Class Form1
                                                 If checkcounter >= 6 Then
                                                     Exit While
                                                 End If
-                                                Workerthread()
+                                                ReadReply()
 
                                             End While
                                             checkcounter = 0

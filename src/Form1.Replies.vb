@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' </summary>
     Public ViewsonicVersion As Integer
 
-    Public Sub Workerthread()
+    Public Sub ReadReply()
         ' Any exception, such as a buffer too short for a Substring or a row index out of range,
         ' is swallowed and the grid keeps its old values.
         Try
@@ -209,8 +209,8 @@ Partial Public Class Form1
                     Case 8  '水平&垂直﨟塊
                     Case 9  '狀態查詢
                         Dim bHasError As Boolean
-                        Dim mm As String
-                        Dim nn As String
+                        Dim statusChar As String
+                        Dim temperatureChar As String
                         If cnt = 4 Then
                             ' Pauses the calling thread for readdelaytime milliseconds before
                             ' parsing.
@@ -219,12 +219,12 @@ Partial Public Class Form1
                             ' Within them, character 2 is the status and character 1 the
                             ' temperature.
                             messagebuffer = messagebuffer.Substring(4, 4)
-                            mm = messagebuffer.Substring(2, 1)
-                            nn = messagebuffer.Substring(1, 1)
+                            statusChar = messagebuffer.Substring(2, 1)
+                            temperatureChar = messagebuffer.Substring(1, 1)
                             ' Status and temperature are raw character codes, not digits:
                             ' Asc(Chr(2)) is 2, the fan icon. Code 4 and anything above 5 set
                             ' bHasError, which also blanks the temperature icon.
-                            Select Case Asc(mm)
+                            Select Case Asc(statusChar)
                                 Case 0  'SysOK
                                     ServerDataGridView("Column12", moduleindex).Value = My.Resources.SysOK  '轉換影像成字串
                                 Case 1  'LampOK
@@ -244,26 +244,26 @@ Partial Public Class Form1
                                 ' 2, 31 to 35 level 3, 36 to 40 level 4, 41 to 99 level 5, and 100
                                 ' and up notread. For example, Chr(28) gives level 2. Levels 1 and
                                 ' 3 use the Tlevel icons only when ViewsonicVersion is 1.
-                                If Asc(nn) < 23 Then
+                                If Asc(temperatureChar) < 23 Then
                                     If ViewsonicVersion = 1 Then
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel1  '轉換影像成字串
                                     Else
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.TempL1   '轉換影像成字串
 
                                     End If
-                                ElseIf Asc(nn) > 22 And Asc(nn) <= 30 Then
+                                ElseIf Asc(temperatureChar) > 22 And Asc(temperatureChar) <= 30 Then
                                     ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel2  '轉換影像成字串
 
-                                ElseIf Asc(nn) > 30 And Asc(nn) <= 35 Then
+                                ElseIf Asc(temperatureChar) > 30 And Asc(temperatureChar) <= 35 Then
                                     If ViewsonicVersion = 1 Then
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel3  '轉換影像成字串
                                     Else
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.TempL3   '轉換影像成字串
 
                                     End If
-                                ElseIf Asc(nn) > 35 And Asc(nn) <= 40 Then
+                                ElseIf Asc(temperatureChar) > 35 And Asc(temperatureChar) <= 40 Then
                                     ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel4   '轉換影像成字串
-                                ElseIf Asc(nn) > 40 And Asc(nn) < 100 Then
+                                ElseIf Asc(temperatureChar) > 40 And Asc(temperatureChar) < 100 Then
                                     ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel5   '轉換影像成字串
                                 Else
                                     ServerDataGridView("Column14", moduleindex).Value = My.Resources.notread   '轉換影像成字串
@@ -277,9 +277,9 @@ Partial Public Class Form1
                             ' trimming, using the same codes.
                             If cnt > 4 Then
                                 System.Threading.Thread.Sleep(readdelaytime)
-                                mm = messagebuffer.Substring(2, 1)
-                                nn = messagebuffer.Substring(1, 1)
-                                Select Case Asc(mm)
+                                statusChar = messagebuffer.Substring(2, 1)
+                                temperatureChar = messagebuffer.Substring(1, 1)
+                                Select Case Asc(statusChar)
                                     Case 0  'SysOK
                                         ServerDataGridView("Column12", moduleindex).Value = My.Resources.SysOK  '轉換影像成字串
                                     Case 1  'LampOK
@@ -295,26 +295,26 @@ Partial Public Class Form1
                                         bHasError = True
                                 End Select
                                 If Not bHasError Then
-                                    If Asc(nn) < 23 Then
+                                    If Asc(temperatureChar) < 23 Then
                                         If ViewsonicVersion = 1 Then
                                             ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel1  '轉換影像成字串
                                         Else
                                             ServerDataGridView("Column14", moduleindex).Value = My.Resources.TempL1   '轉換影像成字串
 
                                         End If
-                                    ElseIf Asc(nn) > 22 And Asc(nn) <= 30 Then
+                                    ElseIf Asc(temperatureChar) > 22 And Asc(temperatureChar) <= 30 Then
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel2  '轉換影像成字串
 
-                                    ElseIf Asc(nn) > 30 And Asc(nn) <= 35 Then
+                                    ElseIf Asc(temperatureChar) > 30 And Asc(temperatureChar) <= 35 Then
                                         If ViewsonicVersion = 1 Then
                                             ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel3 '轉換影像成字串
                                         Else
                                             ServerDataGridView("Column14", moduleindex).Value = My.Resources.TempL3 '轉換影像成字串
 
                                         End If
-                                    ElseIf Asc(nn) > 35 And Asc(nn) <= 40 Then
+                                    ElseIf Asc(temperatureChar) > 35 And Asc(temperatureChar) <= 40 Then
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel4  '轉換影像成字串
-                                    ElseIf Asc(nn) > 40 And Asc(nn) < 100 Then
+                                    ElseIf Asc(temperatureChar) > 40 And Asc(temperatureChar) < 100 Then
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.Tlevel5    '轉換影像成字串
                                     Else
                                         ServerDataGridView("Column14", moduleindex).Value = My.Resources.notread  '轉換影像成字串
@@ -381,7 +381,7 @@ Partial Public Class Form1
 
     Private Sub Winsock_DataArrival(ByVal sender As Winsock_Control.Winsock, ByVal BytesTotal As Integer) Handles Winsock.DataArrival '如果接收到資料
         Try
-            ' cnt is taken from BytesTotal before GetData, so Workerthread can gate parsing on the
+            ' cnt is taken from BytesTotal before GetData, so ReadReply can gate parsing on the
             ' reply length.
             cnt = BytesTotal
             CType(sender, Winsock_Control.Winsock).GetData(messagebuffer)

@@ -345,9 +345,9 @@ Partial Public Class Form1
             .Columns("Column15").HeaderText = rm.GetString("lampalarm")
         End With
 
-        getRecipe.Text = rm.GetString("delete")
-        getRecipe2.Text = rm.GetString("projectorsetting")
-        getRecipe3.Text = rm.GetString("link")
+        deleteMenuItem.Text = rm.GetString("delete")
+        settingMenuItem.Text = rm.GetString("projectorsetting")
+        linkMenuItem.Text = rm.GetString("link")
 
         ' This also writes the labels and tooltips on ServerForm, so its texts follow the same
         ' culture.
@@ -480,19 +480,19 @@ Partial Public Class Form1
     Private Sub InitialDataGridView()
 
         ' Items are added on each call, so this must run only once per form.
-        recipeMenu.Items.Add(getRecipe)
-        recipeMenu.Items.Add(getRecipe2)
-        recipeMenu.Items.Add(getRecipe3)
+        rowMenu.Items.Add(deleteMenuItem)
+        rowMenu.Items.Add(settingMenuItem)
+        rowMenu.Items.Add(linkMenuItem)
 
         ' Only the first four columns open the row menu.
-        ServerDataGridView.Columns("Column1").ContextMenuStrip = recipeMenu
-        ServerDataGridView.Columns("Column2").ContextMenuStrip = recipeMenu
-        ServerDataGridView.Columns("Column3").ContextMenuStrip = recipeMenu
-        ServerDataGridView.Columns("Column4").ContextMenuStrip = recipeMenu
+        ServerDataGridView.Columns("Column1").ContextMenuStrip = rowMenu
+        ServerDataGridView.Columns("Column2").ContextMenuStrip = rowMenu
+        ServerDataGridView.Columns("Column3").ContextMenuStrip = rowMenu
+        ServerDataGridView.Columns("Column4").ContextMenuStrip = rowMenu
 
     End Sub
    
-    Private Sub ShortcutMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub deleteMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         ' clickedCell is assigned outside this method. Nothing happens when it is Nothing.
         If Not clickedCell Is Nothing Then
@@ -506,7 +506,7 @@ Partial Public Class Form1
 
 
     End Sub
-    Private Sub ShortcutMenu3Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub linkMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         If Not clickedCell Is Nothing Then
             ' The row may have been removed since the menu opened, so the index is checked against

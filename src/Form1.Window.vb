@@ -15,9 +15,9 @@ Partial Public Class Form1
             Atop.CFGAPI.DefaultAck(False)
             ' Fields are positional and "@"-separated, so reordering them or dropping an empty ""
             ' slot shifts every later field. Column3 fills two slots.
-            Dim strSTMP As String = ServerDataGridView.Item("Column3", index).Value + "@" + ServerDataGridView.Item("Column5", index).Value + "@" + "admin" + "@" + "7350" + "@" + ServerDataGridView.Item("Column3", index).Value + "@" + ServerDataGridView.Item("Column6", index).Value + "@" + ServerDataGridView.Item("Column7", index).Value + "@" + "" + "@" + "" + "@" + ServerDataGridView.Item("Column4", index).Value + "@" + ""
+            Dim strConfig As String = ServerDataGridView.Item("Column3", index).Value + "@" + ServerDataGridView.Item("Column5", index).Value + "@" + "admin" + "@" + "7350" + "@" + ServerDataGridView.Item("Column3", index).Value + "@" + ServerDataGridView.Item("Column6", index).Value + "@" + ServerDataGridView.Item("Column7", index).Value + "@" + "" + "@" + "" + "@" + ServerDataGridView.Item("Column4", index).Value + "@" + ""
 
-            Atop.CFGAPI.GWConfig(strSTMP)
+            Atop.CFGAPI.GWConfig(strConfig)
         Catch ex As Exception
             MessageBox.Show(ex.Message, rm.GetString("info"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

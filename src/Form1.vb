@@ -113,10 +113,10 @@ Partial Public Class Form1
     Private lCurX As Long
     Private lCurY As Long
     Private IsDragging As Boolean
-    Private getRecipe As System.Windows.Forms.ToolStripMenuItem
-    Private getRecipe2 As System.Windows.Forms.ToolStripMenuItem
-    Private getRecipe3 As System.Windows.Forms.ToolStripMenuItem
-    Private recipeMenu As System.Windows.Forms.ContextMenuStrip
+    Private deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private settingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private linkMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private rowMenu As System.Windows.Forms.ContextMenuStrip
     Public rm As System.Resources.ResourceManager
     Public ci As System.Globalization.CultureInfo
     Private inprocess As Boolean
@@ -146,13 +146,13 @@ Partial Public Class Form1
         InitializeComponent()
         newtooltip = New MyTooltip(components)
         rm = New System.Resources.ResourceManager("TalsaRel.Language", GetType(Form1).Assembly)
-        recipeMenu = New System.Windows.Forms.ContextMenuStrip(components)
-        getRecipe = New System.Windows.Forms.ToolStripMenuItem
-        getRecipe2 = New System.Windows.Forms.ToolStripMenuItem
-        getRecipe3 = New System.Windows.Forms.ToolStripMenuItem
-        AddHandler getRecipe.Click, AddressOf ShortcutMenuClick
-        AddHandler getRecipe2.Click, AddressOf ShortcutMenu2Click
-        AddHandler getRecipe3.Click, AddressOf ShortcutMenu3Click
+        rowMenu = New System.Windows.Forms.ContextMenuStrip(components)
+        deleteMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        settingMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        linkMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        AddHandler deleteMenuItem.Click, AddressOf deleteMenuItem_Click
+        AddHandler settingMenuItem.Click, AddressOf settingMenuItem_Click
+        AddHandler linkMenuItem.Click, AddressOf linkMenuItem_Click
         tTimer = New System.Windows.Forms.Timer(components)
         tMyTimer = New System.Windows.Forms.Timer(components)
         WhiteBMP = My.Resources.white9030

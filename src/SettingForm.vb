@@ -262,23 +262,23 @@ Public Class SettingForm
     End Sub
 
 
-    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closePicture.Click
+    Private Sub closePicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closePicture.Click
         Me.Close()
     End Sub
 
-    Private Sub PictureBox16_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles closePicture.MouseDown
+    Private Sub closePicture_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles closePicture.MouseDown
         closePicture.Image = Global.TalsaRel.My.Resources.ICONResource.windows_off_down
     End Sub
 
-    Private Sub PictureBox16_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles closePicture.MouseEnter
+    Private Sub closePicture_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles closePicture.MouseEnter
         closePicture.Image = Global.TalsaRel.My.Resources.ICONResource.windows_off_move
     End Sub
 
-    Private Sub PictureBox16_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles closePicture.MouseLeave
+    Private Sub closePicture_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles closePicture.MouseLeave
         closePicture.Image = Global.TalsaRel.My.Resources.ICONResource.windows_off_on
     End Sub
 
-    Private Sub PictureBox16_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles closePicture.MouseUp
+    Private Sub closePicture_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles closePicture.MouseUp
         closePicture.Image = Global.TalsaRel.My.Resources.ICONResource.windows_off_move
     End Sub
 
