@@ -2,12 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Module modProFile
-    Public Enum enuNoGetData
-        No_Default = 0 'enuNoGetData.No_Default
-        No_Common = 1 'enuNoGetData.No_Common
-        No_Null_Line = 2 'enuNoGetData.No_Null_Line
-    End Enum
-
     Private lenNewLine As Integer = Len(vbCrLf)
     Public Function MyGetPrivateProfileSectionEx( _
         ByVal lpApplicationName As String, ByVal lpFilename As String) As String
@@ -109,7 +103,7 @@ Module modProFile
 
         strBuff = StrGetPrivateProfileSection(lpApplicationName, strIniFile)
         strLine = RemoveUnSelectLine( _
-            Split(strBuff, vbCrLf), CType(wFlags, modFileTool.enuNoGetData))
+            Split(strBuff, vbCrLf), wFlags)
 
         ' Callers get Nothing, not an empty array, when no lines remain.
         If strLine.Length = 0 Then
