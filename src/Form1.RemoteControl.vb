@@ -90,16 +90,14 @@ Partial Public Class Form1
                         Timer3.Enabled = False
                 End Select
             ElseIf cnt > 3 And cnt < 9 Then
-                Dim BufferString As String
                 Select Case flag_function
                     Case 0
                         If cnt = 4 Then
-                            BufferString = messagebuffer
                             Dim MyPowerStatus As Double
                             ' Val reads only the leading digits and returns 0 when the text does
                             ' not start with a number. Such a reply therefore lands in Case 0 and
                             ' is shown as "projector on".
-                            MyPowerStatus = Val(BufferString.Substring(0, 3))
+                            MyPowerStatus = Val(messagebuffer.Substring(0, 3))
                             messagebuffer = ""
                             ' Codes outside 0, 200, 500 and 800 change nothing on screen.
                             Select Case MyPowerStatus

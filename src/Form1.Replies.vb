@@ -142,7 +142,7 @@ Partial Public Class Form1
                             ' A 16-character reply carries the count in its last 8 characters,
                             ' divided by 60 to whole hours: "0000000000003000" gives 3000 \ 60 =
                             ' 50. Str adds a leading space for the sign, which Val below ignores.
-                            ServerDataGridView("Column10", moduleindex).Value = Str(Int(CLng(Val(messagebuffer.Substring(8, 8))) \ 60))
+                            ServerDataGridView("Column10", moduleindex).Value = Str(CLng(Val(messagebuffer.Substring(8, 8))) \ 60)
                             ' Unselecting the row keeps the selection colours from hiding the red
                             ' or black set below.
                             ServerDataGridView.Rows(moduleindex).Selected = False
@@ -161,7 +161,7 @@ Partial Public Class Form1
                             ' buffer throws into the Catch and nothing changes.
                             If cnt = 8 And (Asc(messagebuffer.Substring(0, 1)) > 47) Then  '最小的ASCII大於0
                                 If messagebuffer.Substring(0, 8) = messagebuffer.Substring(8, 8) Then
-                                    ServerDataGridView("Column10", moduleindex).Value = Str(Int(CLng(Val(messagebuffer.Substring(0, 8))) \ 60))
+                                    ServerDataGridView("Column10", moduleindex).Value = Str(CLng(Val(messagebuffer.Substring(0, 8))) \ 60)
                                     ServerDataGridView.Rows(moduleindex).Selected = False
                                     If Val(ServerDataGridView("Column10", moduleindex).Value) >= Val(ServerDataGridView("Column15", moduleindex).Value) Then
                                         ServerDataGridView.Rows(moduleindex).Cells("Column10").Style.ForeColor = Color.Red
@@ -177,7 +177,7 @@ Partial Public Class Form1
                     Case 3  'LampCheck
                     Case 4  '濾網時間
                         If messagebuffer.Length = 16 Then
-                            ServerDataGridView("Column11", moduleindex).Value = Str(Int(CLng(Val(messagebuffer.Substring(8, 8))) \ 60))
+                            ServerDataGridView("Column11", moduleindex).Value = Str(CLng(Val(messagebuffer.Substring(8, 8))) \ 60)
                             ServerDataGridView.Rows(moduleindex).Selected = False
                             ' Same rule as the lamp hours, with the filter limit taken from
                             ' Column8.
@@ -190,7 +190,7 @@ Partial Public Class Form1
                         Else
                             If cnt = 8 And (Asc(messagebuffer.Substring(0, 1)) > 47) Then  '最小的ASCII大於0
                                 If messagebuffer.Substring(0, 8) = messagebuffer.Substring(8, 8) Then
-                                    ServerDataGridView("Column11", moduleindex).Value = Str(Int(CLng(Val(messagebuffer.Substring(0, 8))) \ 60))
+                                    ServerDataGridView("Column11", moduleindex).Value = Str(CLng(Val(messagebuffer.Substring(0, 8))) \ 60)
                                     ServerDataGridView.Rows(moduleindex).Selected = False
                                     If Val(ServerDataGridView("Column11", moduleindex).Value) >= Val(ServerDataGridView("Column8", moduleindex).Value) Then
                                         ServerDataGridView.Rows(moduleindex).Cells("Column11").Style.ForeColor = Color.Red
@@ -384,8 +384,7 @@ Partial Public Class Form1
             ' cnt is taken from BytesTotal before GetData, so ReadReply can gate parsing on the
             ' reply length.
             cnt = BytesTotal
-            CType(sender, Winsock_Control.Winsock).GetData(messagebuffer)
-            Exit Try
+            sender.GetData(messagebuffer)
         Catch ex As Exception
 
         End Try
@@ -470,8 +469,6 @@ Partial Public Class Form1
         Dim colcnt As Integer
         Dim tmpstr As String
         Dim mydata(11) As String
-        ' A detached cell used only to hold the parsed check value.
-        Dim DatagridRowData As New DataGridViewCheckBoxCell
         ' A missing file is ignored without a message.
         If System.IO.File.Exists(myfilename) Then
             Dim sr As IO.StreamReader = New IO.StreamReader(myfilename)
@@ -491,13 +488,12 @@ Partial Public Class Form1
                     mydata = tmpstr.Split(vbTab)
 
                     ' Either "True" or "ON" checks the box; anything else leaves it unchecked.
-                    If mydata(0) = "True" Or mydata(0) = "ON" Then
-                        DatagridRowData.Value = True
-                    Else
-                        DatagridRowData.Value = False
-                    End If
                     ' The grid was cleared above, so row colcnt is the row just added.
-                    ServerDataGridView.Item("Column1", colcnt).Value = DatagridRowData.Value
+                    If mydata(0) = "True" Or mydata(0) = "ON" Then
+                        ServerDataGridView.Item("Column1", colcnt).Value = True
+                    Else
+                        ServerDataGridView.Item("Column1", colcnt).Value = False
+                    End If
                     ServerDataGridView.Item("Column2", colcnt).Value = mydata(1)
                     ServerDataGridView.Item("Column3", colcnt).Value = mydata(2)
                     ServerDataGridView.Item("Column4", colcnt).Value = mydata(3)

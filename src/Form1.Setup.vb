@@ -367,10 +367,10 @@ Partial Public Class Form1
         ServerForm.newtooltip.SetToolTip(ServerForm.LoginPicture, rm.GetString("loginok"))
         ServerForm.newtooltip.SetToolTip(ServerForm.CancelPicture, rm.GetString("logincancel"))
 
-        NotifyIcon1.Text = My.Application.Info.ProductName.ToString
+        NotifyIcon1.Text = My.Application.Info.ProductName
         ' The "&" turns the following letter into the menu's access key, such as Alt+O for this
         ' item.
-        ContextMenu1.MenuItems.Item(0).Text = rm.GetString("openprogram") + " " + My.Application.Info.ProductName.ToString + "(&O)"
+        ContextMenu1.MenuItems.Item(0).Text = rm.GetString("openprogram") + " " + My.Application.Info.ProductName + "(&O)"
         ContextMenu1.MenuItems.Item(1).Text = rm.GetString("close") + "(&C)"
 
     End Sub

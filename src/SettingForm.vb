@@ -141,7 +141,6 @@ Public Class SettingForm
         End Select
         WritePrivateProfileString("defaults", "filteralarm", Form1.filterdefault, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         Select Case LampTimerComboBox.SelectedIndex
             Case 0
                 Form1.lampdefault = "1000"
@@ -153,7 +152,6 @@ Public Class SettingForm
         End Select
         WritePrivateProfileString("defaults", "lampalarm", Form1.lampdefault, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         If AlarmBox.Checked = True Then
             Form1.alarmcheck = "1"
         Else
@@ -161,7 +159,6 @@ Public Class SettingForm
         End If
         WritePrivateProfileString("defaults", "alarmcheck", Form1.alarmcheck, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         If SourceCheckBox.Checked = True Then
             Form1.sourcecheck = "1"
         Else
@@ -169,7 +166,6 @@ Public Class SettingForm
         End If
         WritePrivateProfileString("defaults", "sourcecheck", Form1.sourcecheck, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         If FilterCheckBox.Checked = True Then
             Form1.filtercheck = "1"
         Else
@@ -177,7 +173,6 @@ Public Class SettingForm
         End If
         WritePrivateProfileString("defaults", "filtercheck", Form1.filtercheck, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         If LampCheckBox.Checked = True Then
             Form1.lampcheck = "1"
         Else
@@ -185,7 +180,6 @@ Public Class SettingForm
         End If
         WritePrivateProfileString("defaults", "lampcheck", Form1.lampcheck, mypath)
 
-        mypath = My.Application.Info.DirectoryPath & "\" & "defaultsetting.ini"
         Select Case CheckComboBox.SelectedIndex
             Case 0
                 Form1.autochecktimer = "1"
