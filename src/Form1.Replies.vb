@@ -332,9 +332,9 @@ Partial Public Class Form1
 
                 End Select
             Else
-                ' Once checkcounter reaches 5 without a usable reply length, status and
-                ' temperature show notread.
-                If checkcounter >= 5 Then
+                ' Once checkcounter reaches LoopCounterMax without a usable reply length, status
+                ' and temperature show notread.
+                If checkcounter >= LoopCounterMax Then
                     ServerDataGridView("Column12", moduleindex).Value = My.Resources.notread
                     ServerDataGridView("Column14", moduleindex).Value = My.Resources.notread
                     GetDataFail = False

@@ -22,11 +22,11 @@ Partial Public Class Form1
             If e.Button = System.Windows.Forms.MouseButtons.Left Then
                 Dim myMessage As New Message
                 myMessage.HWnd = Me.Handle
-                ' A left-button move passes message 161 with WParam 2 through this form's own
-                ' WndProc. Mouse capture is released first so the form stops holding the mouse
+                ' A left-button move passes message 161 with WParam HTCAPTION through this form's
+                ' own WndProc. Mouse capture is released first so the form stops holding the mouse
                 ' input.
                 myMessage.Msg = 161
-                myMessage.WParam = New IntPtr(2)
+                myMessage.WParam = New IntPtr(HitTestResult.HTCAPTION)
                 Me.Capture = False
                 WndProc(myMessage)
             End If
@@ -41,11 +41,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Message 132 goes only to ApiHitTestHandling with rcCaption and never reaches the base class.
-    ''' Every other message, including the one raised from MouseMove, takes the default path.
+    ''' WM_NCHITTEST goes only to ApiHitTestHandling with rcCaption and never reaches the base
+    ''' class. Every other message, including the one raised from MouseMove, takes the default path.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
-        If m.Msg = 132 Then
+        If m.Msg = WM_NCHITTEST Then
             ApiHitTestHandling.FakeCaptionForCaptionlessWindow(Me, m, rcCaption)
         Else
             MyBase.WndProc(m)
